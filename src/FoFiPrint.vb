@@ -96,8 +96,7 @@ Public Class FoFiPrint
     End Sub
 
     ''' <summary>
-    ''' Returns an empty string for CSV output, otherwise the doctype and the opening html and head
-    ''' markup.
+    ''' Returns an empty string for CSV output, otherwise the closing body and html markup.
     ''' </summary>
     Public Function GetHTMLPageFooter() As String
 
@@ -105,9 +104,8 @@ Public Class FoFiPrint
 
         If chkExcel.Checked = True Then
         Else
-            sbReport.Append("<!DOCTYPE HTML PUBLIC '-//W3C//DTD HTML 4.0 Transitional//EN'>")
-            sbReport.Append("<html>")
-            sbReport.Append("<head><title>FoFiPrint</title>")
+            sbReport.Append("</body>")
+            sbReport.Append("</html>")
         End If
 
         Return sbReport.ToString
@@ -116,7 +114,7 @@ Public Class FoFiPrint
 
     ''' <summary>
     ''' Returns an empty string for CSV output, otherwise the doctype and opening markup. It is
-    ''' written at the start of the file and again after the closing table.
+    ''' written at the start of the file, and GetHTMLPageFooter after the closing table.
     ''' </summary>
     Public Function GetHTMLPageHeader() As String
 
@@ -450,7 +448,7 @@ Public Class FoFiPrint
             If chkExcel.Checked = True Then
             Else
                 sw.Write("</table>")
-                sw.Write(GetHTMLPageHeader())
+                sw.Write(GetHTMLPageFooter())
             End If
 
         End If
@@ -616,6 +614,8 @@ Public Class FoFiPrint
 
         ElseIf e.Error IsNot Nothing Then
 
+            MsgBox("Sorry, FoFiPrint was unable to write your report." & vbNewLine & vbNewLine & e.Error.Message, vbInformation, Nothing)
+
         Else
 
             lblLoadingReport.Text = "Loading Report..."
@@ -665,12 +665,12 @@ Public Class FoFiPrint
 
             End If
 
-            ' Buttons are re-enabled only on this completion path.
-            SetPrintButtonStatusEnabled()
-            SetBrowseButtonStatusEnabled()
-            SetAbortButtonStatusDisabled()
-
         End If
+
+        ' Buttons are re-enabled only once the worker has completed, whichever way it ended.
+        SetPrintButtonStatusEnabled()
+        SetBrowseButtonStatusEnabled()
+        SetAbortButtonStatusDisabled()
 
     End Sub
 
@@ -847,13 +847,12 @@ Public Class FoFiPrint
 
     ''' <summary>
     ''' Only sets the flag. The worker stops at its next check, after at most one more item and its
-    ''' 5 ms pause.
+    ''' 5 ms pause. Print and Browse stay disabled until the worker has completed, so Print cannot
+    ''' restart the busy worker or clear the flag before the worker has seen it.
     ''' </summary>
     Private Sub btnAbort_Click(sender As Object, e As EventArgs) Handles btnAbort.Click
 
         bolCancelProcess = True
-        SetPrintButtonStatusEnabled()
-        SetBrowseButtonStatusEnabled()
 
         ProgressBar01.Value = 0
         ProgressBar01.Refresh()

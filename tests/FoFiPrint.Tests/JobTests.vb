@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Reflection
 Imports System.Threading
+Imports System.Windows.Forms
 Imports Xunit
 Imports MainForm = FoFiPrint.FoFiPrint
 
@@ -48,11 +49,11 @@ Public Class JobTests
     End Function
 
     ''' <summary>
-    ''' Clicks Print Preview (and Abort after the given pause) and waits for the worker's own work
-    ''' to end. The form's worker handlers are then unhooked before the worker completes, so
-    ''' LoadReport's Yes/No box never opens in a test.
+    ''' Clicks Print Preview and waits for the worker's own work to end. The form's worker handlers
+    ''' are then unhooked before the worker completes, so LoadReport's Yes/No box never opens in a
+    ''' test.
     ''' </summary>
-    Private Shared Function RunReport(frm As MainForm, folder As String, Optional abortAfterMs As Integer = -1) As String
+    Private Shared Function RunReport(frm As MainForm, folder As String) As String
         Dim written As New ManualResetEvent(False)
         Dim release As New ManualResetEvent(False)
         AddHandler frm.BackgroundWorker01.DoWork, Sub()
@@ -61,14 +62,34 @@ Public Class JobTests
                                                   End Sub
         frm.txtFolderPath.Text = folder
         frm.btnPrintPreview.PerformClick()
-        If abortAfterMs >= 0 Then
-            Thread.Sleep(abortAfterMs)
-            frm.btnAbort.PerformClick()
-        End If
         Assert.True(written.WaitOne(60000), "the report was not written")
         frm.BackgroundWorker01 = Nothing
         release.Set()
         Return File.ReadAllText(Path.Combine(WorkFolder, If(frm.chkExcel.Checked, "FoFiPrint.csv", "FoFiPrint.htm")))
+    End Function
+
+    ''' <summary>
+    ''' Pumps the form's messages until the worker's completion has run, closing any message box
+    ''' that it opens. Returns how many message boxes were closed.
+    ''' </summary>
+    Private Shared Function WaitForCompletion(frm As MainForm) As Integer
+        Dim closed = 0
+        Dim closer As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub()
+                                    For Each open In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot frm).ToList()
+                                        open.Close()
+                                        closed += 1
+                                    Next
+                                End Sub
+        closer.Start()
+        Dim limit = DateTime.Now.AddSeconds(60)
+        Do While frm.BackgroundWorker01.IsBusy AndAlso DateTime.Now < limit
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop
+        Application.DoEvents()
+        closer.Dispose()
+        Return closed
     End Function
 
     <Fact>
@@ -121,6 +142,21 @@ Public Class JobTests
             Assert.Contains(">3 KB</td>", report)
             Assert.Equal(1, Count(report, "Empty Folder"))
         End Using
+        ' A report file that cannot be created is told, and the form is ready for another try.
+        File.Delete(Path.Combine(WorkFolder, "FoFiPrint.htm"))
+        Directory.CreateDirectory(Path.Combine(WorkFolder, "FoFiPrint.htm"))
+        Try
+            Using frm = OpenMainForm()
+                frm.txtFolderPath.Text = root
+                frm.btnPrintPreview.PerformClick()
+                Assert.Equal(1, WaitForCompletion(frm))
+                Assert.True(frm.btnPrintPreview.Enabled)
+                Assert.True(frm.btnBrowse.Enabled)
+                Assert.False(frm.btnAbort.Enabled)
+            End Using
+        Finally
+            Directory.Delete(Path.Combine(WorkFolder, "FoFiPrint.htm"))
+        End Try
     End Sub
 
     <Fact>
@@ -177,7 +213,14 @@ Public Class JobTests
         Next
         AddFiles(root, 50)
         Using frm = OpenMainForm()
-            Dim report = RunReport(frm, root, abortAfterMs:=300)
+            frm.txtFolderPath.Text = root
+            frm.btnPrintPreview.PerformClick()
+            Thread.Sleep(300)
+            frm.btnAbort.PerformClick()
+            ' Print again before the worker has reached its check: it must not start a second run.
+            frm.btnPrintPreview.PerformClick()
+            Assert.Equal(0, WaitForCompletion(frm))
+            Dim report = File.ReadAllText(Path.Combine(WorkFolder, "FoFiPrint.htm"))
             Assert.InRange(Count(report, FolderRow), 1, 3)
             Assert.Equal("Process Aborted", frm.lblStatus.Text)
             Assert.Equal("0", frm.lblFolderCount.Text)
