@@ -143,8 +143,9 @@ Public Class JobTests
             Assert.Equal(1, Count(report, "Empty Folder"))
         End Using
         ' A report file that cannot be created is told, and the form is ready for another try.
-        File.Delete(Path.Combine(WorkFolder, "FoFiPrint.htm"))
-        Directory.CreateDirectory(Path.Combine(WorkFolder, "FoFiPrint.htm"))
+        Dim reportFile = Path.Combine(WorkFolder, "FoFiPrint.htm")
+        File.Delete(reportFile)
+        Directory.CreateDirectory(reportFile)
         Try
             Using frm = OpenMainForm()
                 frm.txtFolderPath.Text = root
@@ -155,7 +156,7 @@ Public Class JobTests
                 Assert.False(frm.btnAbort.Enabled)
             End Using
         Finally
-            Directory.Delete(Path.Combine(WorkFolder, "FoFiPrint.htm"))
+            Directory.Delete(reportFile)
         End Try
     End Sub
 
