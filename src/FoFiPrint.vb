@@ -73,7 +73,7 @@ Public Class FoFiPrint
                         Exit Sub
                     End If
                 End If
-                maryFileList.Add(strFile.ToString)
+                maryFileList.Add(strFile)
                 ' Each pause adds 5 ms per item. A thousand files cost about 5 seconds here and
                 ' another 5 in the write pass.
                 System.Threading.Thread.Sleep(5)
@@ -164,7 +164,7 @@ Public Class FoFiPrint
 
         ' FileMode.Create replaces any earlier report with the same name. The CSV and HTML reports
         ' use different names, set by SetOutPutType.
-        Dim fs As New FileStream(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\FoFiPrint\" & mstrOutputFile & "", FileMode.Create, FileAccess.Write)
+        Dim fs As New FileStream(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\FoFiPrint\" & mstrOutputFile, FileMode.Create, FileAccess.Write)
         Dim sw As New StreamWriter(fs)
 
         Dim lngSize, lngCount01, lngCount02 As Long
@@ -490,7 +490,7 @@ Public Class FoFiPrint
                         Exit Sub
                     End If
                 End If
-                maryFolderList.Add(strFolder.ToString)
+                maryFolderList.Add(strFolder)
                 mstrCurrentFolder = strFolder
                 If bolSubFolders = True Then
                     BuildFolderList()
@@ -758,7 +758,7 @@ Public Class FoFiPrint
 
         If intResults = vbYes Then
             ' Starting a document path opens it with the program associated with its extension.
-            Process.Start(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\FoFiPrint\" & mstrOutputFile & "")
+            Process.Start(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\FoFiPrint\" & mstrOutputFile)
         Else
             MsgBox("Print Process Cancelled")
         End If
