@@ -8,10 +8,11 @@ Imports MainForm = FoFiPrint.FoFiPrint
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' One test per job of the program, driven through the forms' own controls. HOME points at a
-''' fresh folder for the run, so the stored settings and the report folder are the tests' own.
+''' One test for each thing the program does, driven through the forms' own controls. HOME
+''' points at a fresh folder for the run, so the stored settings and the report folder are the
+''' tests' own.
 ''' </summary>
-Public Class JobTests
+Public Class FormTests
 
     Private Shared ReadOnly WorkFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "FoFiPrint")
     Private Const FolderRow As String = "<tr bgcolor='#c8e0fb'>"
